@@ -138,8 +138,8 @@ Friend Class RxClientViewSample
 	End Sub
 	Public Sub mnuPageDwn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPageDwn.Click
 		' A layout page count of -1 skips the upper bound, so the page always advances. Otherwise
-		' the step is allowed while ActivePage is below the count.
-		If RxClientView1.ActivePage < RxClientView1.get_LayoutPages(RxClientView1.ActiveLayout) Or RxClientView1.get_LayoutPages(RxClientView1.ActiveLayout) = -1 Then
+		' pages run from 0 to the count - 1, so the step is allowed while ActivePage is below the last.
+		If RxClientView1.ActivePage < RxClientView1.get_LayoutPages(RxClientView1.ActiveLayout) - 1 Or RxClientView1.get_LayoutPages(RxClientView1.ActiveLayout) = -1 Then
 			RxClientView1.ActivePage = RxClientView1.ActivePage + 1
 		End If
 	End Sub
