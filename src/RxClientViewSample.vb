@@ -213,8 +213,9 @@ Friend Class RxClientViewSample
 				RxClientView1.set_PenStyle(n, Int(item.SubItems(1).Text))
 				RxClientView1.set_PenWidth(n, Val((item.SubItems(2).Text)))
 				' Color text is the OLE integer written earlier, not a color name. Int() parses it
-				' back, including the leading space that Str() adds, for example " 255".
-				RxClientView1.set_PenColor(n, Int(item.SubItems(3).Text))
+				' back, including the leading space that Str() adds, for example " 255", and FromOle
+				' turns it into the Color that the control takes.
+				RxClientView1.set_PenColor(n, System.Drawing.ColorTranslator.FromOle(Int(item.SubItems(3).Text)))
 			Next n
 			RxClientView1.PenTableEnable = 1
 		Else
@@ -323,7 +324,8 @@ Friend Class RxClientViewSample
 			Else
 				item.SubItems.Insert(2, New Windows.Forms.ListViewItem.ListViewSubItem(Nothing, Str(System.Drawing.ColorTranslator.ToOle(RxClientView1.get_FileLayerColor(n)))))
 			End If
-			' Only layer states 0 and 1 get text in the State column.
+			' Only layer states 0 and 1 get text in the State column; any other state gets an empty
+			' State cell, so every row has one for the dialog and the write-back.
 			If RxClientView1.get_FileLayerState(n) = 0 Then
 				If item.SubItems.Count > 3 Then
 					item.SubItems.Item(3).Text = "Off"
@@ -336,6 +338,8 @@ Friend Class RxClientViewSample
 				Else
 					item.SubItems.Insert(3, New Windows.Forms.ListViewItem.ListViewSubItem(Nothing, "On"))
 				End If
+			Else
+				item.SubItems.Insert(3, New Windows.Forms.ListViewItem.ListViewSubItem(Nothing, ""))
 			End If
 		Next n
 		

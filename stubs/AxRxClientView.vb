@@ -276,8 +276,8 @@ Namespace AxRXCLIENTVIEWLib
 			Return mPenColor(pen)
 		End Function
 
-		Public Sub set_PenColor(pen As Integer, oleColor As Integer)
-			mPenColor(pen) = ColorTranslator.FromOle(oleColor)
+		Public Sub set_PenColor(pen As Integer, color As Color)
+			mPenColor(pen) = color
 		End Sub
 
 		Public Sub PenTableRestore()

@@ -193,6 +193,10 @@ Public Class MenuTests
 			Assert.Equal({0, 1, 1}, {viewer.get_FileLayerState(0), viewer.get_FileLayerState(1), viewer.get_FileLayerState(2)})
 			SwitchLayers(form, {1}, "Cancel")
 			Assert.Equal({0, 1, 1}, {viewer.get_FileLayerState(0), viewer.get_FileLayerState(1), viewer.get_FileLayerState(2)})
+			' A state other than 0 and 1 shows an empty State cell, which OK writes back as 0.
+			viewer.set_FileLayerState(2, 2)
+			SwitchLayers(form, {}, "OK")
+			Assert.Equal({0, 1, 0}, {viewer.get_FileLayerState(0), viewer.get_FileLayerState(1), viewer.get_FileLayerState(2)})
 		End Using
 	End Sub
 
