@@ -171,15 +171,13 @@ Friend Class RxClientViewSample
 		RxClientView1.PenTableUnit = 1
 		Dim n As Short
 		Dim item As Windows.Forms.ListViewItem
-		Dim id As String
 		
 		' Pens are listed by position, from 0 to PenTablePens - 1. The write-back after the dialog
 		' uses the same row index as the pen number, so the dialog must keep the rows in this
 		' order and count. With zero pens the loop does not run. n is a Short, so only counts up
 		' to 32767 can be walked.
 		For n = 0 To RxClientView1.PenTablePens - 1
-			id = n.ToString()
-			item = PenDialog.PenView.Items.Add(id)
+			item = PenDialog.PenView.Items.Add(n.ToString())
 			' A new ListViewItem holds only its own text as sub-item 0, so on a fresh row the
 			' Insert branch is the one that runs.
 			If item.SubItems.Count > 1 Then
@@ -211,7 +209,7 @@ Friend Class RxClientViewSample
 			For n = 0 To PenDialog.PenView.Items.Count - 1
 				item = PenDialog.PenView.Items.Item(n)
 				RxClientView1.set_PenStyle(n, Int(item.SubItems(1).Text))
-				RxClientView1.set_PenWidth(n, Val((item.SubItems(2).Text)))
+				RxClientView1.set_PenWidth(n, Val(item.SubItems(2).Text))
 				' Color text is the OLE integer written earlier, not a color name. Int() parses it
 				' back, including the leading space that Str() adds, for example " 255", and FromOle
 				' turns it into the Color that the control takes.
@@ -305,15 +303,13 @@ Friend Class RxClientViewSample
 		Dim n As Short
 		Dim item As Windows.Forms.ListViewItem
 		Dim state As Short
-		Dim id As String
 		
 		' Layers are written back by row index after the dialog, so the row order must match the
 		' layer numbers.
 		For n = 0 To RxClientView1.FileLayers - 1
 			' Str() puts a leading space on the number, so layer ids show as " 0", while pen ids
 			' use ToString and show as "0".
-			id = Str(n)
-			item = LayersDialog.LayerView.Items.Add(id)
+			item = LayersDialog.LayerView.Items.Add(Str(n))
 			If item.SubItems.Count > 1 Then
 				item.SubItems.Item(1).Text = RxClientView1.get_FileLayerName(n)
 			Else
